@@ -4,19 +4,6 @@ Imports System.Text, System.IO
 Module iniFile
 
     ''' <summary>
-    ''' The buffer holds at most nSize characters including the terminator, so longer values come
-    ''' back truncated.
-    ''' </summary>
-    <DllImport("kernel32.dll", CharSet:=CharSet.Auto, SetLastError:=True)>
-    Private Function GetPrivateProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As String,
-                                              ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder,
-                                              ByVal nSize As UInteger, ByVal lpFileName As String) As UInteger
-    End Function
-    <DllImport("kernel32.dll")>
-    Private Function WritePrivateProfileString(lpApplicationName As String, lpKeyName As String, lpString As String, lpFilename As String) As Boolean
-    End Function
-
-    ''' <summary>
     ''' Nothing until GetIniPath first runs; later calls reuse the cached path.
     ''' </summary>
     Private strIniPath As String = Nothing
