@@ -178,7 +178,7 @@ Public Class F010_Main
         If Not Directory.Exists(txOutputPath.Text) Then wMsg = wMsg + "・出力フォルダが存在しません。" + vbLf + "　" + txOutputPath.Text + vbLf
         ' Rejects the case where the PDF sits inside the very subfolder that is deleted and
         ' recreated below.
-        If Path.GetDirectoryName(txInputPath.Text) = wPath Then wMsg = wMsg + "・この出力フォルダは指定できません。" + vbLf + "　入力ファイル設置フォルダと異なるフォルダを指定してください。" + vbLf
+        If txInputPath.Text.Length > 0 AndAlso Path.GetDirectoryName(txInputPath.Text) = wPath Then wMsg = wMsg + "・この出力フォルダは指定できません。" + vbLf + "　入力ファイル設置フォルダと異なるフォルダを指定してください。" + vbLf
 
         If (0 < wMsg.Length) Then
             MsgBox("下記エラーのため、処理を中止しました。" + vbLf + wMsg, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
