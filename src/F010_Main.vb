@@ -176,9 +176,9 @@ Public Class F010_Main
         ' 入力チェック
         If Not File.Exists(txInputPath.Text) Then wMsg = wMsg + "・入力ファイルが存在しません。" + vbLf + "　" + txInputPath.Text + vbLf
         If Not Directory.Exists(txOutputPath.Text) Then wMsg = wMsg + "・出力フォルダが存在しません。" + vbLf + "　" + txOutputPath.Text + vbLf
-        ' Rejects the case where the PDF sits inside the very subfolder that is deleted and
-        ' recreated below.
-        If txInputPath.Text.Length > 0 AndAlso Path.GetDirectoryName(txInputPath.Text) = wPath Then wMsg = wMsg + "・この出力フォルダは指定できません。" + vbLf + "　入力ファイル設置フォルダと異なるフォルダを指定してください。" + vbLf
+        ' Rejects the case where the PDF sits inside or below the very subfolder that is deleted
+        ' and recreated below, whatever the letter case.
+        If txInputPath.Text.Length > 0 AndAlso (Path.GetDirectoryName(txInputPath.Text) + Path.DirectorySeparatorChar).StartsWith(wPath + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then wMsg = wMsg + "・この出力フォルダは指定できません。" + vbLf + "　入力ファイル設置フォルダと異なるフォルダを指定してください。" + vbLf
 
         If (0 < wMsg.Length) Then
             MsgBox("下記エラーのため、処理を中止しました。" + vbLf + wMsg, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
@@ -206,10 +206,16 @@ Public Class F010_Main
 
         controlEnable(False)           'コントロール使用不可
 
-        'ここから有効化（設定したPDFから画像抽出する）
-        getImageFromPDF(txInputPath.Text, wPath)
-
-        controlEnable(True)            'コントロール使用可
+        Try
+            'ここから有効化（設定したPDFから画像抽出する）
+            getImageFromPDF(txInputPath.Text, wPath)
+        Catch
+            'ドラッグイベントを許可する
+            Me.AllowDrop = True
+            Throw
+        Finally
+            controlEnable(True)            'コントロール使用可
+        End Try
 
         If MsgBox("完了しました。" + vbLf + "出力フォルダを開きますか。", vbYesNo) = vbYes Then
             Process.Start("EXPLORER.EXE", wPath)
@@ -228,59 +234,63 @@ Public Class F010_Main
         Dim item As PdfPageBase, item2 As Object        'For文をEach文にするタメ
         Dim wFileName As String
 
-        lPdfDoc.LoadFromFile(iPath1)
+        Try
+            lPdfDoc.LoadFromFile(iPath1)
 
-        ' ProgressBar1 sits at the same place as btAbout, so the button is hidden while the bar
-        ' shows.
-        btAbout.Visible = False                         'ボタン非表示
-
-        ' 進行状況を表示
-        ProgressBar1.Maximum = lPdfDoc.Pages.Count
-        ProgressBar1.Value = 0
-        ProgressBar1.Visible = True
-
-        lMaxLen = Len(lPdfDoc.Pages.Count)
-        'ページごとに画像を抽出して保存 （※ファイル名の全体と全体の数によって、ページ数の桁数を0埋めで調節すれば、数値の大小比較に文字列を用いてもファイル順序がずれない）
-        For Each item In lPdfDoc.Pages
-            lPageCount += 1 'ページ数をカウントアップ
-            ' Image numbering restarts at 1 on each page.
-            Dim imageIndex As Long = 0
+            ' ProgressBar1 sits at the same place as btAbout, so the button is hidden while the bar
+            ' shows.
+            btAbout.Visible = False                         'ボタン非表示
 
             ' 進行状況を表示
-            ProgressBar1.Value = CInt(lPageCount)
+            ProgressBar1.Maximum = lPdfDoc.Pages.Count
+            ProgressBar1.Value = 0
+            ProgressBar1.Visible = True
 
-            Dim images() As Image = item.ExtractImages()
-            For Each item2 In images
-                '現在のページから画像を抽出
-                Dim image As Bitmap = CType(item2, Bitmap)
-                imageIndex += 1
-                ' The name is <pdf name>_<page zero-padded to lMaxLen digits>_<image index>.png.
-                ' For example, page 7, second image of a.pdf with a width of 4 gives a_0007_2.png.
-                wFileName = Path.Combine(iPath2, Path.GetFileNameWithoutExtension(iPath1) + "_" + Format(lPageCount, New String("0"c, lMaxLen)) + "_" & imageIndex & ".png")
+            lMaxLen = Len(CStr(lPdfDoc.Pages.Count))
+            'ページごとに画像を抽出して保存 （※ファイル名の全体と全体の数によって、ページ数の桁数を0埋めで調節すれば、数値の大小比較に文字列を用いてもファイル順序がずれない）
+            For Each item In lPdfDoc.Pages
+                lPageCount += 1 'ページ数をカウントアップ
+                ' Image numbering restarts at 1 on each page.
+                Dim imageIndex As Long = 0
 
-                '選択されていた出力フォーマットで保存
-                Select Case txFormat.Text
-                    ' These strings must match the combo box items and the "JPEG" test in
-                    ' txFormat_SelectedIndexChanged.
-                    Case "PNG"
-                        image.Save(wFileName, System.Drawing.Imaging.ImageFormat.Png)
-                    Case "JPEG"
-                        ImageControl.SaveImage(image, wFileName, tbQuality.Value)
-                    Case "Bitmap"
-                        ' The name was built with .png, so the bitmap branch swaps the extension
-                        ' before saving.
-                        wFileName = System.IO.Path.ChangeExtension(wFileName, ".bmp")
-                        image.Save(wFileName, System.Drawing.Imaging.ImageFormat.Bmp)
-                End Select
+                ' 進行状況を表示
+                ProgressBar1.Value = CInt(lPageCount)
+
+                Dim images() As Image = item.ExtractImages()
+                For Each item2 In images
+                    '現在のページから画像を抽出
+                    Dim image As Bitmap = CType(item2, Bitmap)
+                    imageIndex += 1
+                    ' The name is <pdf name>_<page zero-padded to lMaxLen digits>_<image index>.png.
+                    ' For example, page 7, second image of a.pdf with a width of 4 gives a_0007_2.png.
+                    wFileName = Path.Combine(iPath2, Path.GetFileNameWithoutExtension(iPath1) + "_" + Format(lPageCount, New String("0"c, lMaxLen)) + "_" & imageIndex & ".png")
+
+                    '選択されていた出力フォーマットで保存
+                    Select Case txFormat.Text
+                        ' These strings must match the combo box items and the "JPEG" test in
+                        ' txFormat_SelectedIndexChanged.
+                        Case "PNG"
+                            image.Save(wFileName, System.Drawing.Imaging.ImageFormat.Png)
+                        Case "JPEG"
+                            ImageControl.SaveImage(image, wFileName, tbQuality.Value)
+                        Case "Bitmap"
+                            ' The name was built with .png, so the bitmap branch swaps the extension
+                            ' before saving.
+                            wFileName = System.IO.Path.ChangeExtension(wFileName, ".bmp")
+                            image.Save(wFileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                    End Select
+                    image.Dispose()
+                Next
             Next
-        Next
 
-        ' 進行状況を消す
-        ProgressBar1.Visible = False
+        Finally
+            ' 進行状況を消す
+            ProgressBar1.Visible = False
 
-        btAbout.Visible = True                          'ボタン表示
+            btAbout.Visible = True                          'ボタン表示
 
-        lPdfDoc.Dispose()
+            lPdfDoc.Dispose()
+        End Try
     End Sub
 
     Private Sub btSelect_InputPath_Click(sender As Object, e As EventArgs) Handles btSelect_InputPath.Click

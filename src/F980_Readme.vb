@@ -28,8 +28,8 @@ Public Class F980_Readme
         Me.Size = New Size(currentWidth, dockArea.Height)
 
         'ウィンドウの左上隅をワーキングエリアの左上隅に配置します
-        Me.Top = 0
-        Me.Left = 0
+        Me.Top = dockArea.Top
+        Me.Left = dockArea.Left
 
         '表示値のセット
         With txDescription

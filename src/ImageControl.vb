@@ -25,8 +25,11 @@ Module ImageControl
         ext = IO.Path.GetExtension(ext).ToLower()
         ' Any existing extension is replaced: "out\p1.png" becomes "out\p1.jpg".
         Dim path = IO.Path.ChangeExtension(iPath1, ext)
-        iBmp.Save(path, ieInfo, ep)
-        ep.Dispose()
+        Try
+            iBmp.Save(path, ieInfo, ep)
+        Finally
+            ep.Dispose()
+        End Try
     End Sub
 
     ''' <summary>

@@ -21,9 +21,9 @@ Public Class MainWindowTests
         wMain.Close()
 
         Dim wOutput As String = Path.Combine(wFolder, "doc")
-        Assert.Equal({"doc_0001_1", "doc_0001_2", "doc_0002_1"}.Select(Function(n) n & iExtension),
+        Assert.Equal({"doc_1_1", "doc_1_2", "doc_2_1"}.Select(Function(n) n & iExtension),
                      Directory.GetFiles(wOutput).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
-        For Each wExpected In {("doc_0001_1", New Size(8, 8)), ("doc_0001_2", New Size(12, 6)), ("doc_0002_1", New Size(5, 9))}
+        For Each wExpected In {("doc_1_1", New Size(8, 8)), ("doc_1_2", New Size(12, 6)), ("doc_2_1", New Size(5, 9))}
             Using wImage As Image = Image.FromFile(Path.Combine(wOutput, wExpected.Item1 & iExtension))
                 Assert.Equal(wExpected.Item2, wImage.Size)
                 Assert.Equal(wFormats(iExtension).Guid, wImage.RawFormat.Guid)
@@ -91,11 +91,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub RunRefusesAnOutputWhoseSubfolderHoldsThePdf()
+    Public Sub RunWithACorruptPdfGivesTheWindowBack()
         Dim wFolder As String = NewFolder()
         Dim wMain As F010_Main = ShowMain()
 
-        wMain.txInputPath.Text = MakePdf(Directory.CreateDirectory(Path.Combine(wFolder, "doc")).FullName, "doc")
+        wMain.txInputPath.Text = Path.Combine(wFolder, "doc.pdf")
+        File.WriteAllText(wMain.txInputPath.Text, "not a PDF")
+        wMain.txOutputPath.Text = wFolder
+        Assert.ThrowsAny(Of Exception)(Sub() wMain.btRun.PerformClick())
+        Assert.True(wMain.btRun.Enabled)
+        Assert.True(wMain.AllowDrop)
+        wMain.Close()
+    End Sub
+
+    <Theory>
+    <InlineData("doc")>
+    <InlineData("doc/sub")>
+    Public Sub RunRefusesAnOutputWhoseSubfolderHoldsThePdf(iPdfFolder As String)
+        Dim wFolder As String = NewFolder()
+        Dim wMain As F010_Main = ShowMain()
+
+        wMain.txInputPath.Text = MakePdf(Directory.CreateDirectory(Path.Combine(wFolder, iPdfFolder)).FullName, "doc")
         wMain.txOutputPath.Text = wFolder
         Using wBoxes As New MessageBoxes(DialogResult.OK)
             wMain.btRun.PerformClick()
