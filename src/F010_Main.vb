@@ -282,7 +282,6 @@ Public Class F010_Main
                     image.Dispose()
                 Next
             Next
-
         Finally
             ' 進行状況を消す
             ProgressBar1.Visible = False
