@@ -33,15 +33,15 @@ Module ImageControl
     End Sub
 
     ''' <summary>
-    ''' mineTypeから、ImageCodecInfoを返す
+    ''' mimeTypeから、ImageCodecInfoを返す
     ''' </summary>
-    ''' <param name="mineType"></param>
+    ''' <param name="mimeType"></param>
     ''' <returns></returns>
-    Public Function GetEncoderInfo(mineType As String) As ImageCodecInfo
+    Public Function GetEncoderInfo(mimeType As String) As ImageCodecInfo
         Dim imageEncoders As ImageCodecInfo() = ImageCodecInfo.GetImageEncoders()
 
         For Each enc As ImageCodecInfo In imageEncoders
-            If enc.MimeType = mineType Then
+            If enc.MimeType = mimeType Then
                 Return enc
             End If
         Next
