@@ -68,13 +68,13 @@ Public Class F990_Version
     End Sub
     Private Sub btOpenReadme_Click(sender As Object, e As EventArgs) Handles btOpenReadme.Click
         'Readme子画面を表示する
-        Dim yaCfm As New F980_Readme
-        yaCfm.ShowInTaskbar = False
-        yaCfm.StartPosition = FormStartPosition.CenterScreen
+        Dim frm As New F980_Readme
+        frm.ShowInTaskbar = False
+        frm.StartPosition = FormStartPosition.CenterScreen
         Me.Enabled = False
-        yaCfm.ShowDialog(Me)
+        frm.ShowDialog(Me)
         Me.Enabled = True
         ' A form shown with ShowDialog is not disposed when it closes, so it is released here.
-        yaCfm.Dispose()
+        frm.Dispose()
     End Sub
 End Class
