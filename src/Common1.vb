@@ -28,17 +28,17 @@ Module Common1
     ''' 略した場合、FALSEとしディレクトリの実在確認を行う.</param>
     Public Function getLivingPath(ByVal iBasePath As String, Optional ByVal iIfNotFoundPath As String = "",
                                   Optional ByVal iTargetIsFile As Boolean = False) As String
-        Dim retAUT As Boolean = False
+        Dim notFound As Boolean = False
 
         ' The function name holds the result; each pass moves it up one folder.
         getLivingPath = iBasePath
         ' An empty path, or one whose drive root is missing, goes straight to the fallback.
         If getLivingPath.Length = 0 OrElse Not IO.Directory.Exists(Path.GetPathRoot(getLivingPath)) Then
-            retAUT = True
+            notFound = True
         End If
 
         Do
-            If retAUT Then
+            If notFound Then
                 ' With no fallback given, the user's Documents folder is returned.
                 If iIfNotFoundPath.Length = 0 Then
                     getLivingPath = System.Environment.GetFolderPath(
@@ -71,7 +71,7 @@ Module Common1
             ' used: "C:\" trims to "C:".
             If tmpPathStr Is Nothing OrElse
                      tmpPathStr.Where(Function(c) c = "\").Count = 0 Then
-                retAUT = True
+                notFound = True
                 Continue Do
             End If
 
