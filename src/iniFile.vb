@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices, EIFP.iniFile
 Imports System.Text, System.IO
 
 Module iniFile
