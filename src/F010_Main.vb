@@ -231,7 +231,7 @@ Public Class F010_Main
         Dim lPdfDoc As New PdfDocument()
         Dim lMaxLen As Long   'ページ数の桁数を示す文字表記
         Dim lPageCount As Long = 0                      'ページ数
-        Dim item As PdfPageBase, item2 As Object        'For文をEach文にするタメ
+        Dim item As PdfPageBase        'For文をEach文にするタメ
         Dim wFileName As String
 
         Try
@@ -256,10 +256,8 @@ Public Class F010_Main
                 ' 進行状況を表示
                 ProgressBar1.Value = CInt(lPageCount)
 
-                Dim images() As Image = item.ExtractImages()
-                For Each item2 In images
+                For Each image As Bitmap In item.ExtractImages()
                     '現在のページから画像を抽出
-                    Dim image As Bitmap = CType(item2, Bitmap)
                     imageIndex += 1
                     ' The name is <pdf name>_<page zero-padded to lMaxLen digits>_<image index>.png.
                     ' For example, page 7, second image of a.pdf with a width of 4 gives a_0007_2.png.
