@@ -21,11 +21,10 @@ Public Class F980_Readme
         '画面左上のアイコンをメイン画面と同じにする
         Me.Icon = sysIcon
         'ワーキングエリアの高さと幅に設定
-        Dim currentWidth = Me.Width
         Dim dockArea As Rectangle = Screen.GetWorkingArea(Me)
         ' Width stays at the designer size and height fills the working area of the screen showing
         ' the form; MinimumSize was taken before this.
-        Me.Size = New Size(currentWidth, dockArea.Height)
+        Me.Size = New Size(Me.Width, dockArea.Height)
 
         'ウィンドウの左上隅をワーキングエリアの左上隅に配置します
         Me.Top = dockArea.Top
